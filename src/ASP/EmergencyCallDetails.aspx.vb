@@ -15,6 +15,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()> _
 Public Class ns_emergencycalldetails_aspx
     Inherits NS_EmergencyCallDetails
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
     Private Shared __stringResource As Object
@@ -831,7 +832,7 @@ Public Class ns_emergencycalldetails_aspx
         ' doctor list is re-rendered on every asynchronous postback, including Save and Show.
         ctl.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control8))
         ctl.ID = "UpdatePanel2"
-        CType(ctl, IAttributeAccessor).SetAttribute("style", "height:90%;")
+        ' Mono's UpdatePanel is no IAttributeAccessor: the page text's #UpdatePanel2 rule gives it height:90%.
         result = ctl
         Return result
     End Function
