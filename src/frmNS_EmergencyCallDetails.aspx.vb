@@ -55,7 +55,7 @@ Partial Class NS_EmergencyCallDetails
         End Try
     End Sub
 
-    <WebMethod()> _
+    <WebMethod(EnableSession:=True)> _
     Public Shared Function EmergencyCallDetails(ByVal paramData As System.Collections.Generic.Dictionary(Of String, String)) As Boolean
 
         Dim _NSDoctorCallSheduleBLL As New Cylaza.Sysatro.CAS.Domain.NSDoctorCallSheduleBLL()
@@ -63,6 +63,7 @@ Partial Class NS_EmergencyCallDetails
         Dim _NSDoctorCallDetailsDto As New Cylaza.Sysatro.CAS.Core.NSDoctorCallDetailsDto()
         Dim ErrStr As String = ""
 
+        If HttpContext.Current.Session("HoCode") Is Nothing Then Return False
         Try
 
             _NSDoctorCallDetailsDto.DoCode = paramData.Item("DocCode")
@@ -142,6 +143,7 @@ Partial Class NS_EmergencyCallDetails
             rptCallDetails.DataSource = Nothing
             rptCallDetails.DataBind()
             txtDepartment.Value = ""
+            hidDepartment.Value = ""
 
         Catch ex As Exception
             Dim _GenFunction As New GenFunction()

@@ -38,8 +38,15 @@ Public Class CallScheduleTests
                                                       "IsCallAttended", saved(4), "PatientNo", saved(0), "IPNo", saved(1), "VisitNo", saved(2),
                                                       "CallDate", DateTime.Today.ToString("dd/MM/yyyy"), "CallTime", saved(3)))
         Next
+        ' A call sent without a signed-in session is refused and not saved.
+        Assert.Equal("{""d"":false}", site.SaveCall(site.NewBrowser(), "DocCode", "D1", "DepCode", department, "CallStatus", "No session", "CallPurpose", "chest pain",
+                                                   "IsCallAttended", "Y", "PatientNo", patient, "IPNo", "IP1", "VisitNo", "",
+                                                   "CallDate", DateTime.Today.ToString("dd/MM/yyyy"), "CallTime", "10:30 AM"))
+        ' A call whose attended column is empty in the database shows No.
+        site.Sql(String.Format("INSERT INTO DOCTOR_CALL (DSC_DOCODE, DSC_DEPCODE, DSC_CALLSTATUS, DSC_PURPOSE, DSC_PTNO, DSC_IPNO, DSC_CALLDATE, DSD_CALLTIME) " &
+                               "VALUES ('D1', '{1}', 'Not known', 'chest pain', '{2}', 'IP1', '{0}', '{0} 12:00:00')", today, department, patient))
 
-        Assert.Equal({"09:30 AM|chest pain|No|Busy", "02:05 PM|chest pain|Yes|Came"},
+        Assert.Equal({"09:30 AM|chest pain|No|Busy", "12:00 PM|chest pain|No|Not known", "02:05 PM|chest pain|Yes|Came"},
                      View(client, SiteFixture.PagePath & "?CallFrom=NS&Pt_No=" & patient & "&IpNo=IP1", department))
         Assert.Equal({"11:00 AM|chest pain|Yes|Visit one"},
                      View(client, SiteFixture.PagePath & "?CallFrom=CA&Pt_No=" & patient & "&VisitNo=V1", department))

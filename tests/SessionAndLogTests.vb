@@ -23,7 +23,7 @@ Public Class SessionAndLogTests
     Public Sub ACallDateNotInDayMonthYearIsRefusedAndLogged()
         Dim log As String = Path.Combine(site.Root, "site/App_Data/ErrorLog.txt")
         Dim before As Integer = If(File.Exists(log), File.ReadAllText(log).Length, 0)
-        Dim answer As String = site.SaveCall(site.NewBrowser(), "DocCode", "D1", "DepCode", "LOG", "CallStatus", "", "CallPurpose", "",
+        Dim answer As String = site.SaveCall(site.SignedInBrowser("H01"), "DocCode", "D1", "DepCode", "LOG", "CallStatus", "", "CallPurpose", "",
                                              "IsCallAttended", "N", "PatientNo", "P1", "IPNo", "IP1", "VisitNo", "",
                                              "CallDate", "2026-12-15", "CallTime", "02:05 PM")
         Assert.Equal("{""d"":false}", answer)

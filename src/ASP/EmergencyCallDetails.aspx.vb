@@ -723,7 +723,7 @@ Public Class ns_emergencycalldetails_aspx
         container = CType(target.BindingContainer, RepeaterItem)
         ' Me.Eval reads the current repeater row from the data-binding context, not from
         ' container. A value of exactly "Y" shows Yes, and any other value shows No.
-        target.Text = Convert.ToString(IIf(Me.Eval("DSC_CALLATTENDED") = "Y", "Yes", "No"), CultureInfo.CurrentCulture)
+        target.Text = Convert.ToString(IIf(Convert.ToString(Me.Eval("DSC_CALLATTENDED")) = "Y", "Yes", "No"), CultureInfo.CurrentCulture)
     End Sub
 
     <DebuggerNonUserCode()> _
