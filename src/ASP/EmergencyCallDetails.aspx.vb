@@ -46,8 +46,7 @@ Public Class ns_emergencycalldetails_aspx
     ''' </summary>
     Protected Overrides ReadOnly Property SupportAutoEvents() As Boolean
         Get
-            Dim result As Boolean = False
-            Return result
+            Return False
         End Get
     End Property
 
@@ -867,12 +866,8 @@ Public Class ns_emergencycalldetails_aspx
         ctl.ID = "btnCancel"
         ctl.CssClass = "NewButton"
         ctl.Text = "Cancel [Alt+C]"
-        ' The width is 100 pixels and the height 30, set through one Unit variable that is
-        ' reassigned between the two.
-        Dim size As Unit = New Unit(100.0R, UnitType.Pixel)
-        ctl.Width = size
-        size = New Unit(30.0R, UnitType.Pixel)
-        ctl.Height = size
+        ctl.Width = New Unit(100.0R, UnitType.Pixel)
+        ctl.Height = New Unit(30.0R, UnitType.Pixel)
         ctl.UseSubmitBehavior = False
         result = ctl
         Return result
@@ -1067,8 +1062,7 @@ Public Class ns_emergencycalldetails_aspx
 
     <DebuggerNonUserCode()> _
     Public Overrides Function GetTypeHashCode() As Integer
-        Dim result As Integer = -1102452571
-        Return result
+        Return -1102452571
     End Function
 
     <DebuggerNonUserCode()> _
