@@ -61,7 +61,6 @@ Partial Class NS_EmergencyCallDetails
         Dim _NSDoctorCallSheduleBLL As New Cylaza.Sysatro.CAS.Domain.NSDoctorCallSheduleBLL()
         Dim _GenFunction As New GenFunction()
         Dim _NSDoctorCallDetailsDto As New Cylaza.Sysatro.CAS.Core.NSDoctorCallDetailsDto()
-        Dim ErrStr As String = ""
 
         If HttpContext.Current.Session("HoCode") Is Nothing Then Return False
         Try
@@ -80,8 +79,7 @@ Partial Class NS_EmergencyCallDetails
             _NSDoctorCallSheduleBLL.SaveDoctorsCallShedule(_NSDoctorCallDetailsDto)
             Return True
         Catch ex As Exception
-            Dim _GenFunction1 As New GenFunction()
-            _GenFunction1.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
+            _GenFunction.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
             Return False
         End Try
     End Function
