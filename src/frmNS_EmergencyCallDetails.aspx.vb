@@ -87,7 +87,7 @@ Partial Class NS_EmergencyCallDetails
     Protected Sub rptDoctor_ItemCommand(ByVal source As Object, ByVal e As System.Web.UI.WebControls.RepeaterCommandEventArgs) Handles rptDoctor.ItemCommand
 
 
-        If e.CommandName = "DeleteRow" Then
+        If e.CommandName = "ViewCalls" Then
 
 
             If rptCallDetails.Items.Count > 0 Then

@@ -67,7 +67,7 @@ Public Class CallScheduleTests
     Private Shared Function View(ByVal client As HttpClient, ByVal url As String, ByVal department As String) As IEnumerable(Of String)
         Dim shown As String = Show(client, url, department)
         Dim calls As String = SiteFixture.PostBack(client, url, shown, "txtDate", DateTime.Today.ToString("dd/MM/yyyy"), "hidDepartment", department,
-                                                   "rptDoctor$ctl01$imgDelete.x", "4", "rptDoctor$ctl01$imgDelete.y", "4")
+                                                   "rptDoctor$ctl01$imgView.x", "4", "rptDoctor$ctl01$imgView.y", "4")
         Return Regex.Matches(calls, "lblCallTime_\d+"" class=""Doctor"">([^<]*)<[\s\S]*?lblCallPurpose_\d+"">([^<]*)<[\s\S]*?" &
                                     "lblCallAttendDetail_\d+"">([^<]*)<[\s\S]*?lblCallSatus_\d+"">([^<]*)<").
             Select(Function(m) String.Join("|", m.Groups(1).Value, m.Groups(2).Value, m.Groups(3).Value, m.Groups(4).Value)).ToList()

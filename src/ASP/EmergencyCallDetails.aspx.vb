@@ -380,14 +380,14 @@ Public Class ns_emergencycalldetails_aspx
         Dim ctl As New ImageButton()
         ctl.TemplateControl = Me
         ctl.ApplyStyleSheetSkin(Me)
-        ctl.ID = "imgDelete"
+        ctl.ID = "imgView"
         CType(ctl, IAttributeAccessor).SetAttribute("Style", "padding: 0px")
         ctl.CssClass = "NewButton"
         ctl.ImageUrl = "../img/ViewIcon.png"
         ctl.ToolTip = "View"
         ' The repeater's ItemCommand handler tells this button apart by this command name.
         ' Renaming it on one side breaks the match.
-        ctl.CommandName = "DeleteRow"
+        ctl.CommandName = "ViewCalls"
         AddHandler ctl.DataBinding, AddressOf Me.__DataBinding__control16
         result = ctl
         Return result
